@@ -85,7 +85,7 @@ Module Globals
                         Registration.IsActivated = True
                         IsProUnlocked = True
                         WriteRegistration(True)
-                        frmMain.CheckActivation(False)
+                        ShowProTabs()
                         Return "X-Desktop SMS PRO Is Now Activated. Please close this window."
                     Case "Invalid"
                         Return "Inavlid Activation Key."
@@ -103,6 +103,13 @@ Module Globals
             Return "There was an error with your activation. Error ACT1911"
         End Try
     End Function
+
+    ''' <summary>
+    ''' Kept apart from ActivatePro, which then still runs where frmMain cannot be loaded (Mono has no WPF).
+    ''' </summary>
+    Private Sub ShowProTabs()
+        frmMain.CheckActivation(False)
+    End Sub
 
     Private Sub WriteRegistration(ByVal [override] As Boolean)
         If [override] Then

@@ -49,6 +49,10 @@ Partial Class frmEditContacts
         Me.DataGridView1.Size = New System.Drawing.Size(285, 176)
         Me.DataGridView1.TabIndex = 0
         '
+        'ContactsBindingSource
+        '
+        Me.ContactsBindingSource.DataSource = GetType(GarreZo.SMS.Desktop.Contact)
+        '
         'btnSave
         '
         Me.btnSave.Location = New System.Drawing.Point(187, 188)

@@ -1,0 +1,13 @@
+Public Class frmAbout
+    Private Sub frmAbout_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        'Show the program's name, version and description from its assembly
+        Me.Text = "About " & My.Application.Info.ProductName
+        lblProductName.Text = My.Application.Info.ProductName
+        lblVersion.Text = "Version " & My.Application.Info.Version.ToString()
+        lblDescription.Text = My.Application.Info.Description
+    End Sub
+
+    Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
+        Me.Close()
+    End Sub
+End Class
