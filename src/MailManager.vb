@@ -1,5 +1,3 @@
-Imports GarreZo.Pop3.Framework
-
 ''' <summary>
 ''' Reads the PRO edition's incoming SMS replies from the user's POP3 mailbox and keeps them in AppStorage.
 ''' </summary>

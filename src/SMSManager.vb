@@ -1,5 +1,3 @@
-Imports System.Net.Mail
-
 Public Class SMSManager
     Private Sub New()
         'Hide Constructor No Need To Be Initialized

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Xml.Serialization
-
 Public Class Serialization
     Private Sub New()
         'Hide Constructor No Need To Be Initialized

@@ -1,6 +1,5 @@
 ' Stand-in for GarreZo.Pop3.Framework, the maker's POP3 and MIME library, which cannot be had here.
 ' It holds only the members that MailManager and frmMain call, and hands the POP3 and MIME work on to MailKit and MimeKit.
-Imports System.IO
 
 Namespace GarreZo.Pop3.Framework
     ''' <summary>One session with a POP3 mailbox.</summary>

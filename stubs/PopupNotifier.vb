@@ -1,8 +1,5 @@
 ' Stand-in for GarreZo.Controls.NotificationWindow, the maker's WinForms popup control, which cannot be had here.
 ' It holds only the members that frmMain's designer and code use.
-Imports System.ComponentModel
-Imports System.Drawing.Drawing2D
-Imports System.Media
 
 Namespace GarreZo.Controls.NotificationWindow
     ''' <summary>Shows a borderless topmost window at the bottom right of the screen for Delay milliseconds.</summary>

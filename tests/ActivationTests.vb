@@ -1,5 +1,3 @@
-Imports GarreZo.SMS.Desktop
-
 ' The start's activation against the licence server's stand-in, which refuses everything.
 Public Class ActivationTests
     Private ReadOnly Settings As GarreZo.SMS.Desktop.My.MySettings = GarreZo.SMS.Desktop.My.MySettings.Default

@@ -1,5 +1,3 @@
-Imports GarreZo.SMS.Desktop
-
 ' Contacts.xml lies under MyDocuments, which is HOME under Mono: tests/run points HOME at a fresh folder.
 Public Class ContactsTests
     Private ReadOnly SaveLocation As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "X-Desktop", "Data", "Contacts.xml")

@@ -1,5 +1,3 @@
-Imports GarreZo.SMS.Desktop
-
 Public Class FormsTests
     <Fact>
     Public Sub EditContactsListsContactsInGrid()

@@ -1,5 +1,3 @@
-Imports GarreZo.SMS.Desktop
-
 ' Against the servers of stubs/mailserver, whose run folder is MAIL_RUN: every message sent lands in its Maildir,
 ' which the POP3 user sms (password sms) reads; the Other provider points at them.
 Public Class MailTests
