@@ -14,8 +14,7 @@ Public Class ContactCollection
             My.Computer.FileSystem.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\X-Desktop\Data")
         End If
 
-        ' An empty collection is never written, so removing all contacts leaves the old file for
-        ' Load.
+        ' An empty collection is not written: its old file is deleted, so removed contacts stay gone.
         If Me.Count >= 1 Then
             Dim xml As String = Serialization.ObjectToXML(Me)
 
@@ -23,6 +22,8 @@ Public Class ContactCollection
                 ' False overwrites the file instead of appending.
                 My.Computer.FileSystem.WriteAllText(SaveLocation, xml, False)
             End If
+        ElseIf My.Computer.FileSystem.FileExists(SaveLocation) Then
+            My.Computer.FileSystem.DeleteFile(SaveLocation)
         End If
 
     End Sub

@@ -6,7 +6,7 @@ Public Class frmEditContacts
     Private Sub frmEditContacts_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             'Bind the contacts to the grid
-            Me.ContactsBindingSource.DataSource = Globals.Contacts.ToList
+            Me.ContactsBindingSource.DataSource = Globals.Contacts
         Catch ex As Exception
 
         End Try
@@ -19,7 +19,7 @@ Public Class frmEditContacts
             ' Shown only when Save returns without throwing.
             MsgBox("All Changes Have Been Saved.", MsgBoxStyle.Information)
         Catch ex As Exception
-
+            MsgBox("There was an error while saving your contacts. Please try again later.", MsgBoxStyle.Information)
         End Try
     End Sub
 

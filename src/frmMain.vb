@@ -51,9 +51,10 @@ Public Class frmMain
 
             Contacts.Load() 'Load Contacts
             If Contacts.Count >= 1 Then
-                ' Items is cleared first so names already listed by the handler are not listed
-                ' twice.
+                ' Items and the autocomplete source are cleared first so names already listed by
+                ' the handler are not listed twice.
                 cboContacts.Items.Clear()
+                cboContacts.AutoCompleteCustomSource.Clear()
                 For Each item As Contact In Contacts
                     cboContacts.AutoCompleteCustomSource.Add(item.Name)
                     cboContacts.Items.Add(item.Name)
@@ -155,8 +156,8 @@ Public Class frmMain
             ' The button caption doubles as the send state: it reads "Cancel" only while bwSendSMS
             ' is running.
             If btnSend.Text = "Cancel" Then
-                ' The completion handler reports cancellation from IsCancel, not e.Cancelled, so
-                ' the flag must be set here.
+                ' A send already under way still goes out: the completion handler reports
+                ' cancellation from e.Cancelled.
                 Me.IsCancel = True
                 bwSendSMS.CancelAsync()
                 Return
@@ -171,7 +172,7 @@ Public Class frmMain
                 If SentCount <= 25 Or IsProUnlocked Then
                     pbLoading.Visible = True
                     btnSend.Text = "Cancel"
-                    bwSendSMS.RunWorkerAsync()
+                    bwSendSMS.RunWorkerAsync({txtCell.Text, txtFromEmail.Text.Trim, txtMessage.Text})
                     ' Counted when the send starts, so failed or canceled sends still use up the
                     ' limit.
                     SentCount += 1
@@ -195,6 +196,13 @@ Public Class frmMain
     ''' <param name="e">The Contact Information (Name & Cell)</param>
     ''' <remarks>Gets Called Automatically When New Contact Has Been Added, Functionality Is Based Upon Observable Contact Collection</remarks>
     Private Sub Contacts_CollectionChanged(ByVal sender As Object, ByVal e As System.Collections.Specialized.NotifyCollectionChangedEventArgs)
+        ' A contact deleted in frmEditContacts leaves both lists; it has no NewItems.
+        If e.Action = System.Collections.Specialized.NotifyCollectionChangedAction.Remove Then
+            Dim OldContact As Contact = e.OldItems(0)
+            cboContacts.Items.Remove(OldContact.Name)
+            cboContacts.AutoCompleteCustomSource.Remove(OldContact.Name)
+            Return
+        End If
         Dim NewContact As Contact = e.NewItems(0)
         cboContacts.Items.Add(NewContact.Name)
         cboContacts.AutoCompleteCustomSource.Add(NewContact.Name)
@@ -291,8 +299,10 @@ Public Class frmMain
         Try
             If bwSendSMS.CancellationPending Then
                 e.Cancel = True
+            Else
+                ' Cell, From and message, read on the UI thread by btnSend_Click.
+                SMSManager.Send(e.Argument(0), e.Argument(1), e.Argument(2))
             End If
-            SMSManager.Send(txtCell.Text, txtFromEmail.Text.Trim, txtMessage.Text)
         Catch ex As Exception
             ' Exceptions do not reach RunWorkerCompleted; this flag carries the failure there and
             ' is cleared after it is reported.
@@ -306,11 +316,10 @@ Public Class frmMain
     ''' <param name="e">Event Arguements</param>
     ''' <remarks></remarks>
     Private Sub bwSendSMS_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwSendSMS.RunWorkerCompleted
-        If IsCancel Then
+        If e.Cancelled Then
             MsgBox("Your SMS Has Been Canceled", MsgBoxStyle.Information)
             btnSend.Text = "Send SMS"
             pbLoading.Visible = False
-            ' Cleared so the next send's result is reported normally.
             IsCancel = False
         Else
             If IsErrorSending Then

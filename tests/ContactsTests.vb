@@ -20,7 +20,7 @@ Public Class ContactsTests
     End Sub
 
     <Fact>
-    Public Sub SaveOfEmptyCollectionKeepsOldFileAndLoadWithoutFileIsFalse()
+    Public Sub SaveOfEmptyCollectionRemovesOldContactsAndLoadWithoutFileIsFalse()
         Assert.False(New ContactCollection().Load())
 
         Dim contacts As New ContactCollection()
@@ -30,7 +30,7 @@ Public Class ContactsTests
         contacts.Save()
 
         Dim loaded As New ContactCollection()
-        Assert.True(loaded.Load())
-        Assert.Equal("Ann", loaded.Single().Name)
+        Assert.False(loaded.Load())
+        Assert.Empty(loaded)
     End Sub
 End Class
