@@ -436,9 +436,9 @@ Public Class frmMain
                 ' The combo holds seconds; the timer and setting hold milliseconds, e.g. "50"
                 ' becomes 50000. Non-numeric text or a value below 1 throws, and the catch leaves
                 ' the timer and setting unchanged.
-                Dim val As Integer = CType(Integer.Parse(cboReCheckInterval.Text) * 1000, Integer)
-                Me.tmInbox.Interval = val
-                My.Settings.EmailCheckRate = val
+                Dim interval As Integer = Integer.Parse(cboReCheckInterval.Text) * 1000
+                Me.tmInbox.Interval = interval
+                My.Settings.EmailCheckRate = interval
                 My.Settings.Save()
             End If
         Catch ex As Exception
