@@ -27,8 +27,7 @@ Public Class MailManager
     Public Sub GetMessages()
         Using client As Pop3Client = Connect(My.Settings.PopProvider, My.Settings.PopUsername, My.Settings.PopPassword)
             For i As Integer = 0 To client.GetMessageCount() - 1
-                Dim message As Mime.Message = client.GetMessage(i)
-                AddMessage(message)
+                AddMessage(client.GetMessage(i))
                 client.DeleteMessage(i)
             Next
             client.Disconnect()

@@ -374,8 +374,7 @@ Public Class frmMain
         Try
             btnTest.Enabled = False
             ' Any exception from validation is treated the same as an invalid account.
-            Dim val As Object = MailMan.ValidateSettings(cboProvider.Text, txtEmail.Text.Trim(), txtPassword.Text.Trim())
-            If CBool(val) Then
+            If MailMan.ValidateSettings(cboProvider.Text, txtEmail.Text.Trim(), txtPassword.Text.Trim()) Then
                 btnSave.Enabled = True 'Enable Save
                 ' PopTested is saved at once, but inbox checks also need PopUsername, which only
                 ' btnSave writes.
